@@ -1,0 +1,39 @@
+Imports System.Data.SqlServerCe
+
+Public Class ABCTramo
+    Dim ubica As String
+    ''' <summary>
+    ''' Runs whenever the form regains focus, e.g. after the summary dialog closes, so the grid is
+    ''' refilled; ClearBeforeFill prevents duplicate rows.
+    ''' </summary>
+    Private Sub ABCTramo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+        ubica = tramo
+        ' Quotes are doubled to stay inside the literal; the trailing * makes this a prefix match.
+        InventarioBindingSource.Filter = String.Format("Ubicacion Like '" & Replace(ubica, "'", "''")) + "*'"
+        Me.InventarioTableAdapter.Fill(Me.InventDataSet1.Inventario)
+    End Sub
+
+    Private Sub ABCTramo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ubica = tramo
+        InventarioBindingSource.Filter = String.Format("Ubicacion Like '" & Replace(ubica, "'", "''")) + "*'"
+        Me.InventarioTableAdapter.Fill(Me.InventDataSet1.Inventario)
+    End Sub
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        flagControl = True
+        Me.Close()
+    End Sub
+
+    Private Sub DataGrid1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid1.Click
+        Dim iCurrentRow As Integer
+
+        iCurrentRow = DataGrid1.CurrentRowIndex
+        ' Indexes follow the table style column order: Codigo, Ubicacion, Cantidad, id.
+        sCodigo = CType(DataGrid1.Item(iCurrentRow, 0), String)
+        sUbica = CType(DataGrid1.Item(iCurrentRow, 1), String)
+        sQty = CType(DataGrid1.Item(iCurrentRow, 2), String)
+        sID = CType(DataGrid1.Item(iCurrentRow, 3), String)
+        Dim SumView As New InventarioSummaryViewDialog()
+
+        SumView.ShowDialog()
+    End Sub
+End Class
