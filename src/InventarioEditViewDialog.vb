@@ -38,7 +38,7 @@ Public Class InventarioEditViewDialog
 
         ' Get .exe path and add backslash at the end. 
         appPath = Path.GetDirectoryName( _
-            Assembly.GetExecutingAssembly().GetName().CodeBase) & "\"
+            Assembly.GetExecutingAssembly().Location) & "\"
 
         Return appPath
     End Function

@@ -73,13 +73,15 @@ Public Class InventarioSummaryViewDialog
 
     Public Function GetAppPath() As String
         ' The trailing backslash is needed because the file name is appended right after it.
-        Return Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase) + "\"
+        Return Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) + "\"
     End Function
 
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim instance As New InventarioEditViewDialog
         instance.ShowDialog()
+        ' A modal dialog that closes raises neither GotFocus nor Activated here.
+        InventarioSummaryViewDialog_GotFocus(Me, e)
 
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -140,7 +142,7 @@ Public Class InventarioSummaryViewDialog
 
     End Sub
 
-    Private Sub InventarioSummaryViewDialog_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub InventarioSummaryViewDialog_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.Activated
 
         ' Load runs once per instance, so the quantity is read from sQty again each time the form
         ' regains focus.

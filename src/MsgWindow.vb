@@ -13,6 +13,10 @@ Public Class MsgWindow
 
     Dim msgform As Inventario
 
+    Public Sub New(ByVal msgform As Inventario)
+        Me.msgform = msgform
+    End Sub
+
     Protected Overrides Sub WndProc(ByRef msg As Microsoft.WindowsCE.Forms.Message)
         Select Case msg.Msg
             Case WM_APP

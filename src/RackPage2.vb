@@ -12,13 +12,17 @@ Public Class RackPage2
 
 
     Public Function GetAppPath() As String
-        ' For example, a CodeBase of \Program Files\Inventarios\Inventarios.exe gives \Program
+        ' For example, a Location of \Program Files\Inventarios\Inventarios.exe gives \Program
         ' Files\Inventarios\, with the trailing backslash the database name needs.
-        Return System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase) + "\"
+        Return System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) + "\"
     End Function
 
     Private Sub RackPage2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono's DataGrid loses its current row when rows arrive with no add-new row, so the row is
+        ' allowed while filling and turned off again: the device's grid never had it.
+        UbicaBindingSource.AllowNew = True
         UbicaTableAdapter.Fill(Me.InventDataSet1.Ubica)
+        UbicaBindingSource.AllowNew = False
 
         If Me.DataGrid1.VisibleRowCount > 0 Then
             FlagDatos = True
@@ -32,10 +36,12 @@ Public Class RackPage2
         End If
     End Sub
 
-    Private Sub RackPage2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub RackPage2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.Activated
         ' Repeats the load steps so the grid and total are current after returning from the
         ' new-location, count or delete actions.
+        UbicaBindingSource.AllowNew = True
         UbicaTableAdapter.Fill(Me.InventDataSet1.Ubica)
+        UbicaBindingSource.AllowNew = False
 
         If Me.DataGrid1.VisibleRowCount > 0 Then
             FlagDatos = True
@@ -203,8 +209,8 @@ Public Class RackPage2
             ubicacion = CStr(DataGrid1.Item(index, 1))
             iRackGlobal = CInt(ubicacion)
 
-            ScreenInv.Show()
-            ScreenInv.Focus()
+            Inventario.Show()
+            Inventario.Focus()
         Else
             MsgBox("Ingrese primero una ubicacion")
         End If

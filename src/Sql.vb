@@ -73,9 +73,9 @@ Public Class Sql
     End Sub
 
     Public Function GetAppPath() As String
-        ' CodeBase is the path of the running executable. The trailing backslash lets callers
+        ' Location is the path of the running executable. The trailing backslash lets callers
         ' append a file name directly, so "\App\Inv.exe" becomes "\App\".
-        Return System.IO.Path.GetDirectoryName([Assembly].GetExecutingAssembly().GetName.CodeBase) + "\"
+        Return System.IO.Path.GetDirectoryName([Assembly].GetExecutingAssembly().Location) + "\"
     End Function
 
     Public Sub convertToSQL(ByVal csvLocation As String)
