@@ -33,6 +33,8 @@ Public Class ABCTramo
         Dim iCurrentRow As Integer
 
         iCurrentRow = DataGrid1.CurrentRowIndex
+        ' With no counts no row is current: the BindingSource says -1 where Mono's grid still says 0.
+        If InventarioBindingSource.Position < 0 Then Exit Sub
         ' Indexes follow the table style column order: Codigo, Ubicacion, Cantidad, id.
         sCodigo = CType(DataGrid1.Item(iCurrentRow, 0), String)
         sUbica = CType(DataGrid1.Item(iCurrentRow, 1), String)
@@ -41,6 +43,7 @@ Public Class ABCTramo
         Dim SumView As New InventarioSummaryViewDialog()
 
         SumView.ShowDialog()
+        SumView.Dispose()
         ' A modal dialog that closes raises neither GotFocus nor Activated here, so the grid is refilled.
         ABCTramo_GotFocus(Me, e)
     End Sub

@@ -80,6 +80,7 @@ Public Class InventarioSummaryViewDialog
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim instance As New InventarioEditViewDialog
         instance.ShowDialog()
+        instance.Dispose()
         ' A modal dialog that closes raises neither GotFocus nor Activated here.
         InventarioSummaryViewDialog_GotFocus(Me, e)
 
@@ -123,6 +124,7 @@ Public Class InventarioSummaryViewDialog
         While reader1.Read
             queryQty = reader1.Item("Cantidad")
         End While
+        reader1.Close()
 
         ' For example, a stored quantity of "10" and an sQty of "3" store 7.
         queryString = Val(queryQty) - Val(sQty)

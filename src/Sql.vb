@@ -58,7 +58,7 @@ Public Class Sql
 
         ssceCommand.CommandText = "CREATE TABLE Inventario(id int IDENTITY(0,1) PRIMARY KEY, Codigo nvarchar(32), Ubicacion nvarchar(10), Cantidad int)"
         ssceCommand.ExecuteNonQuery()
-        ssceCommand.CommandText = "CREATE INDEX CodigoID ON Datos(Codigo)"
+        ssceCommand.CommandText = "CREATE INDEX CodigoID ON Inventario(Codigo)"
         ssceCommand.ExecuteNonQuery()
 
         ssceCommand.CommandText = "CREATE TABLE Ubica(id int IDENTITY(0,1) PRIMARY KEY, Ubicacion nvarchar(10), Cantidad int)"
@@ -166,13 +166,13 @@ Public Class Sql
         Arch.Close()
         GoTo L_Exit
 L_Error:
-        ' Error 5 writes the failing record to the log and resumes at the statement after the one
+        ' Error 5 appends the failing record to the log and resumes at the statement after the one
         ' that raised it.
         If Err.Number = 5 Then
-            Bitacora = New System.IO.StreamWriter(ruta & "errores.txt")
+            Bitacora = New System.IO.StreamWriter(ruta & "errores.txt", True)
 
 
-            Bitacora.WriteLine(Record(0) & "," & Record(1) & "," & Record(2) & "," & Record(3) & "," & Record(4) & "," & Record(5) & "," & Record(6) & "," & Record(7))
+            Bitacora.WriteLine(Registro)
             Bitacora.Close()
             Resume Next
         End If
@@ -185,15 +185,20 @@ L_Error:
             sound.Play()
             MsgBox("No hay archivos a Cargar!!!, Favor de copiarlos a la terminal e intente nuevamente. Importacion Cancelada...")
             okContinue = False
+        Else
+            sound.Play()
+            MsgBox("Error en la importacion: " & Err.Description & " Importacion Cancelada...")
+            okContinue = False
         End If
 L_Exit:
+        If Not Arch Is Nothing Then Arch.Close()
         If (ssceconn.State = ConnectionState.Open) Then
 
             ssceconn.Close()
         End If
 
-        ' okContinue is cleared only for errors 9 and 53. Any other error falls through to L_Exit,
-        ' which still closes the connection and shows the completion message.
+        ' okContinue is cleared by every error but 5, which resumes, so only a whole import shows
+        ' the completion message.
         If okContinue Then
             Concluye = TimeOfDay
             MsgBox("Importacion Finalizada Inicio:" & Comienza & " Fin:" & Concluye)
@@ -207,8 +212,7 @@ L_Exit:
     End Sub
 
     ''' <summary>
-    ''' Fills only desc and precio. When nothing matches, the function's default value, with every
-    ''' field Nothing, is returned.
+    ''' Fills only desc and precio. When nothing matches, every field is returned as Nothing.
     ''' </summary>
     Public Function verifyScan(ByVal scan As String) As info
         Dim alfa As String
@@ -257,14 +261,15 @@ L_Exit:
             ' price raises an exception here.
             infop.precio = reader("precio")
             infop.desc = reader("Descripcion")
-            Return infop
+            Exit While
         End While
+        reader.Close()
 
         If (ssceconn.State = ConnectionState.Open) Then
             ssceconn.Close()
         End If
 
-        Return verifyScan
+        Return infop
     End Function
 
     Public Function verifyAgc(ByVal scan As String) As info3
@@ -309,14 +314,15 @@ L_Exit:
         While reader.Read()
             infoa.item = reader("codigo")
             infoa.desc = reader("descripcion")
-            Return infoa
+            Exit While
         End While
+        reader.Close()
 
         If (ssceconn.State = ConnectionState.Open) Then
             ssceconn.Close()
         End If
 
-        Return verifyAgc
+        Return infoa
     End Function
 
 

@@ -170,6 +170,10 @@ Namespace System.Data.SqlServerCe
             Return rows.Read()
         End Function
 
+        Public Sub Close()
+            rows.Close()
+        End Sub
+
         Default Public ReadOnly Property Item(ByVal name As String) As Object
             Get
                 Return rows(name)

@@ -36,7 +36,7 @@ Public Class CountTests
                   Forms.RackPage2.btnRack.PerformClick()
                   Forms.NewRack.txtUbica.Text = "A1"
                   Forms.NewRack.btnAceptar.PerformClick()
-                  Application.DoEvents()
+                  Settle()
                   Assert.Equal({"A1 0"}, Ubica())
                   Assert.Equal("A1", Forms.RackPage2.DataGrid1.Item(0, 0))
               End Sub)
@@ -50,7 +50,7 @@ Public Class CountTests
                   Forms.RackPage2.btnSelect.PerformClick()
                   Assert.Equal("Ingrese primero una ubicacion", Messages.Single())
                   Counted()
-                  Application.DoEvents()
+                  Settle()
                   Forms.RackPage2.DataGrid1.CurrentRowIndex = 1
                   Forms.RackPage2.btnSelect.PerformClick()
                   Assert.Equal({"B2", "4"}, {tramo, iRackGlobal.ToString()})
@@ -89,6 +89,18 @@ Public Class CountTests
                   Dim grid As DataGrid = Forms.ABCTramo.DataGrid1
                   Assert.Equal(2, grid.VisibleRowCount)
                   Assert.Equal({"750", "A1", "751", "A1"}, {grid.Item(0, 0), grid.Item(0, 1), grid.Item(1, 0), grid.Item(1, 1)})
+              End Sub)
+    End Sub
+
+    <Fact>
+    Sub TapOnALocationWithNoCountsOpensNothing()
+        RunUi(Sub()
+                  inst.Inserta_Ubica("C3")
+                  Forms.RackPage2.Show()
+                  Forms.RackPage2.btnSelect.PerformClick()
+                  Forms.Inventario.btnRevisar.PerformClick()
+                  Raise(Forms.ABCTramo.DataGrid1, "OnClick", EventArgs.Empty)
+                  Assert.Empty(Application.OpenForms.OfType(Of InventarioSummaryViewDialog))
               End Sub)
     End Sub
 
@@ -160,7 +172,7 @@ Public Class CountTests
     Sub EliminarRemovesTheLocation()
         RunUi(Sub()
                   Counted()
-                  Application.DoEvents()
+                  Settle()
                   Forms.RackPage2.DataGrid1.CurrentRowIndex = 1
                   Steps(Answer(DialogResult.Yes))
                   GetType(RackPage2).GetMethod("btnDelete_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.RackPage2, {Nothing, EventArgs.Empty})

@@ -48,6 +48,26 @@ Public Class MainTests
                   Forms.Main.btnImportar.PerformClick()
                   Assert.StartsWith("Error en el formato", Messages.Last())
                   Assert.Equal({"1"}, Rows("SELECT Codigo AS r FROM Datos"))
+
+                  ruta = Card & "Falta\"
+                  Steps(Answer(DialogResult.OK))
+                  Forms.Main.btnImportar.PerformClick()
+                  Assert.StartsWith("Error en la importacion", Messages.Last())
+              End Sub)
+    End Sub
+
+    <Fact>
+    Sub ImportLogsEachRefusedRecord()
+        RunUi(Sub()
+                  ' A catalogue that refuses a repeated code makes those inserts fail.
+                  Rows("CREATE UNIQUE INDEX Unico ON Datos(Codigo)")
+                  Sku("1,Leche,23.50", "1,Leche,24", "2,Pan,35", "2,Pan,36")
+                  Forms.Main.Show()
+                  Steps(Answer(DialogResult.OK), Answer(DialogResult.OK))
+                  Forms.Main.btnImportar.PerformClick()
+                  Assert.Equal({"1,Leche,24", "2,Pan,36"}, File.ReadAllLines(Card & "errores.txt"))
+                  Assert.Equal("Revise archivo de errores, hubieron codigos duplicados.", Messages.Last())
+                  Assert.Equal({"1", "2"}, Rows("SELECT Codigo AS r FROM Datos"))
               End Sub)
     End Sub
 
@@ -94,7 +114,7 @@ Public Class MainTests
                   Assert.False(Forms.Main.Visible)
                   Forms.AbreTramo.txtDesc.Text = "Tienda"
                   Forms.AbreTramo.btnAceptar.PerformClick()
-                  Application.DoEvents()
+                  Settle()
                   Assert.Equal("Tienda", sArchivo)
                   Assert.False(Forms.AbreTramo.Visible)
                   Assert.True(Forms.RackPage2.Visible)

@@ -73,6 +73,14 @@ Module Ui
         GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
     End Sub
 
+    ''' <summary>Lets the window manager activate the forms just shown, as a user's pause does.</summary>
+    Sub Settle()
+        Dim until As Date = Now.AddMilliseconds(500)
+        While Now < until
+            Application.DoEvents()
+        End While
+    End Sub
+
     Sub Enter(ByVal box As TextBox, ByVal text As String)
         box.Text = text
         Raise(box, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
