@@ -22,18 +22,17 @@ Public Class Sql
         Dim precio As Decimal
     End Structure
 
-    Structure info3
+    Structure infoAgc
         Dim item As String
         Dim desc As String
     End Structure
 
     Dim infop As New info
-    Dim infoa As New info3
+    Dim infoa As New infoAgc
 
 
     Public Sub cTable()
-        Dim ssceCommand As SqlCeCommand = ssceconn.CreateCommand
-        Dim ssceCommand2 As SqlCeCommand = ssceconn.CreateCommand
+        Dim ssceCommand As SqlCeCommand
 
         If Not File.Exists(path) Then
             File.Delete(path)
@@ -82,17 +81,14 @@ Public Class Sql
 
         Dim Comienza As Date
         Dim Concluye As Date
-        Dim cantidad As Integer = 0
-        Dim pantalla As Integer
+        Dim Pantalla As Integer
         Dim Pasos As Integer
         Dim Record() As String
         Dim Registro As String
         Dim okContinue As Boolean = True
-        Dim dupa As Boolean = False
 
 
         Dim ssceCommand As SqlCeCommand = ssceconn.CreateCommand
-        Dim ssceCommand2 As SqlCeCommand = ssceconn.CreateCommand
         Pasos = 0
         Pantalla = 0
 
@@ -129,7 +125,6 @@ Public Class Sql
         Pantalla = 1
         Pasos = 1
         Do
-            dupa = False
             Registro = Sr.ReadLine
 
             If Registro Is Nothing Then
@@ -215,8 +210,6 @@ L_Exit:
     ''' Fills only desc and precio. When nothing matches, every field is returned as Nothing.
     ''' </summary>
     Public Function verifyScan(ByVal scan As String) As info
-        Dim alfa As String
-
         Try
             If (ssceconn.State = ConnectionState.Closed) Then
                 ssceconn.Open()
@@ -226,21 +219,15 @@ L_Exit:
             Return verifyScan
         End Try
 
-        Dim temp As String = Nothing
-
         Dim reader As SqlCeDataReader
 
-
-        alfa = scan
-        Dim result As String = Nothing
-        Dim cnt As Integer = scan.Length
         Dim ssceCommand As SqlCeCommand = ssceconn.CreateCommand
 
         ssceCommand.CommandType = CommandType.TableDirect
         ssceCommand.IndexName = "DatoID"
         ssceCommand.CommandText = "Datos"
 
-        Dim fkValue() As Object = New Object() {alfa}
+        Dim fkValue() As Object = New Object() {scan}
         ' Match limits the reader to rows whose DatoID key equals the scanned code exactly, and
         ' Seek positions it on the first of them.
         ssceCommand.SetRange(DbRangeOptions.Match, fkValue, Nothing)
@@ -272,9 +259,7 @@ L_Exit:
         Return infop
     End Function
 
-    Public Function verifyAgc(ByVal scan As String) As info3
-        Dim alfa As String
-
+    Public Function verifyAgc(ByVal scan As String) As infoAgc
         Try
             If (ssceconn.State = ConnectionState.Closed) Then
                 ssceconn.Open()
@@ -284,14 +269,8 @@ L_Exit:
             Return verifyAgc
         End Try
 
-        Dim temp As String = Nothing
-
         Dim reader As SqlCeDataReader
 
-
-        alfa = scan
-        Dim result As String = Nothing
-        Dim cnt As Integer = scan.Length
         Dim ssceCommand As SqlCeCommand = ssceconn.CreateCommand
 
         ssceCommand.CommandType = CommandType.TableDirect
@@ -300,7 +279,7 @@ L_Exit:
         ssceCommand.IndexName = "Codigo"
         ssceCommand.CommandText = "Agc"
 
-        Dim fkValue() As Object = New Object() {alfa}
+        Dim fkValue() As Object = New Object() {scan}
         ssceCommand.SetRange(DbRangeOptions.Match, fkValue, Nothing)
         reader = ssceCommand.ExecuteReader(CommandBehavior.Default)
 
@@ -437,7 +416,7 @@ L_Exit:
         End If
 
         Dim ssceCommand As SqlCeCommand = New SqlCeCommand("DELETE FROM Inventario", ssceconn)
-        Dim ssceDataReader As SqlCeDataReader = ssceCommand.ExecuteReader()
+        ssceCommand.ExecuteNonQuery()
 
         If (ssceconn.State = ConnectionState.Open) Then
             ssceconn.Close()
@@ -451,7 +430,7 @@ L_Exit:
 
         End If
         Dim ssceCommand As SqlCeCommand = New SqlCeCommand("DELETE FROM Ubica", ssceconn)
-        Dim ssceDataReader As SqlCeDataReader = ssceCommand.ExecuteReader()
+        ssceCommand.ExecuteNonQuery()
 
         If (ssceconn.State = ConnectionState.Open) Then
             ssceconn.Close()
@@ -459,14 +438,12 @@ L_Exit:
     End Sub
 
     Public Sub exportInvtToFile()
-        Dim dsc As DataSet = New DataSet
         ' Chr(59) is a semicolon, so the exported fields are semicolon-separated.
-        Dim typeTab As Integer = 59
+        Dim separador As Integer = 59
         Dim response As DialogResult
         Dim pregunta As Boolean = False
         Dim comando As New SqlCeCommand
-        Dim myConnection As System.IO.FileStream
-        Dim da As SqlCeDataAdapter = New SqlCeDataAdapter
+        Dim archivo As System.IO.FileStream
 
         ' The default button is No, which writes "Codigo;Cantidad". Yes writes
         ' "Ubicacion;Codigo;Cantidad", for example "A1;123;4".
@@ -484,19 +461,17 @@ L_Exit:
             sfile = "\StorageCard\INVENTARIOS\" & sArchivo & ".txt"
             ' FileMode.CreateNew raises an IOException if the file already exists, so each
             ' sArchivo name can be exported only once. The INVENTARIOS folder must already exist.
-            myConnection = New System.IO.FileStream(sfile, FileMode.CreateNew, FileAccess.Write)
+            archivo = New System.IO.FileStream(sfile, FileMode.CreateNew, FileAccess.Write)
         Else
             sfile = "\SDMMC\INVENTARIOS\invt" & sArchivo & ".txt"
-            myConnection = New System.IO.FileStream(sfile, FileMode.CreateNew, FileAccess.Write)
+            archivo = New System.IO.FileStream(sfile, FileMode.CreateNew, FileAccess.Write)
         End If
 
-        Dim ReportWriter As New System.IO.StreamWriter(myConnection)
+        Dim ReportWriter As New System.IO.StreamWriter(archivo)
         Dim linea As String
-        comando.CommandText = ""
         comando.CommandText = "SELECT * FROM Inventario"
         comando.Connection = ssceconn
-        ' 1 is the value of CommandType.Text.
-        comando.CommandType = 1
+        comando.CommandType = CommandType.Text
         Dim theReader As SqlCeDataReader
 
         theReader = comando.ExecuteReader
@@ -504,16 +479,16 @@ L_Exit:
 
 
             If pregunta = False Then
-                linea = theReader("Codigo") & Chr(typeTab) & theReader("Cantidad")
+                linea = theReader("Codigo") & Chr(separador) & theReader("Cantidad")
                 ReportWriter.WriteLine(linea)
 
             Else
-                linea = theReader("Ubicacion") & Chr(typeTab) & theReader("Codigo") & Chr(typeTab) & theReader("Cantidad")
+                linea = theReader("Ubicacion") & Chr(separador) & theReader("Codigo") & Chr(separador) & theReader("Cantidad")
                 ReportWriter.WriteLine(linea)
             End If
         End While
         ReportWriter.Close()
-        myConnection.Close()
+        archivo.Close()
 
         If (ssceconn.State = ConnectionState.Open) Then
             ssceconn.Close()

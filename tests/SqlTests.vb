@@ -28,7 +28,7 @@ Public Class SqlTests
                   Rows("CREATE TABLE Agc(Codigo nvarchar(32), Descripcion nvarchar(65))")
                   Rows("CREATE INDEX Codigo ON Agc(Codigo)")
                   Rows("INSERT INTO Agc VALUES ('9', 'Agua')")
-                  Dim found As Sql.info3 = inst.verifyAgc("9")
+                  Dim found As Sql.infoAgc = inst.verifyAgc("9")
                   Assert.Equal({"9", "Agua"}, {found.item, found.desc})
                   Assert.Null(inst.verifyAgc("8").desc)
               End Sub)
