@@ -96,13 +96,13 @@ Public Class RackPage2
 
         Dim ssceCmd As SqlCeCommand = New SqlCeCommand
         Dim result As DialogResult
-        Dim FlagGuardaTodo As Boolean = False
+        Dim FlagGuardaUbicacion As Boolean = False
 
         ' Yes writes three fields per line (Ubicacion,Codigo,Cantidad). No writes only
-        ' Codigo,Cantidad, so the flag name reads backwards from the prompt.
+        ' Codigo,Cantidad.
         result = MessageBox.Show("Guardar archivos por Ubicacion?", "Guarda por Ubicacion/Todo", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
         If result = DialogResult.Yes Then
-            FlagGuardaTodo = True
+            FlagGuardaUbicacion = True
         End If
 
         Dim path As String
@@ -129,7 +129,7 @@ Public Class RackPage2
 
         While ssceDR.Read()
 
-            If Not FlagGuardaTodo Then
+            If Not FlagGuardaUbicacion Then
                 writer.Write(ssceDR.Item("Codigo").ToString().Trim() & "," & ssceDR.Item("Cantidad").ToString().Trim())
                 writer.WriteLine()
             Else
@@ -154,15 +154,14 @@ Public Class RackPage2
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim ssceCmd As SqlCeCommand = New SqlCeCommand
-        ssceCmd.CommandText = ""
         Dim result As DialogResult
-        Dim iRack As String
+        Dim sRack As String
         result = MessageBox.Show("Esta seguro de eliminar el rack ? ", "Eliminar Rack", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
 
         If result = DialogResult.Yes Then
             Dim index As Integer
             index = DataGrid1.CurrentRowIndex
-            iRack = CStr(DataGrid1.Item(index, 0))
+            sRack = CStr(DataGrid1.Item(index, 0))
 
             If (ssceconn.State = ConnectionState.Closed) Then
                 ssceconn.Open()
@@ -172,13 +171,11 @@ Public Class RackPage2
             ssceCmd.CommandType = CommandType.Text
             ' One parameter serves both DELETE statements below, so the location row and its
             ' counted items match the same value.
-            ssceCmd.Parameters.AddWithValue("@ubicacion", iRack)
+            ssceCmd.Parameters.AddWithValue("@ubicacion", sRack)
 
-            ssceCmd.CommandText = ""
             ssceCmd.CommandText = "DELETE FROM Ubica WHERE Ubicacion = @ubicacion"
             ssceCmd.ExecuteNonQuery()
 
-            ssceCmd.CommandText = ""
             ssceCmd.CommandText = "DELETE FROM Inventario WHERE Ubicacion = @ubicacion"
             ssceCmd.ExecuteNonQuery()
 
@@ -196,18 +193,15 @@ Public Class RackPage2
     Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
         If Me.DataGrid1.VisibleRowCount > 0 Then
             Dim index As Integer
-            Dim ubicacion As String
 
             index = DataGrid1.CurrentRowIndex
 
             ' Column 0 is Ubicacion, following the grid's column style order.
-            ubicacion = CStr(DataGrid1.Item(index, 0))
-            tramo = ubicacion
+            tramo = CStr(DataGrid1.Item(index, 0))
 
             ' Column 1 is Cantidad, following the grid's column style order. A non-numeric value
             ' makes CInt throw.
-            ubicacion = CStr(DataGrid1.Item(index, 1))
-            iRackGlobal = CInt(ubicacion)
+            iRackGlobal = CInt(DataGrid1.Item(index, 1))
 
             Inventario.Show()
             Inventario.Focus()
