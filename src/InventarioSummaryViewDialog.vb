@@ -90,8 +90,7 @@ Public Class InventarioSummaryViewDialog
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim queryString, queryQty As String
-        Dim cmd As New SqlCeCommand
+        Dim newQty, queryQty As String
         Dim cmd1 As New SqlCeCommand
         If (ssceconn.State = ConnectionState.Closed) Then
             ssceconn.Open()
@@ -127,10 +126,10 @@ Public Class InventarioSummaryViewDialog
         reader1.Close()
 
         ' For example, a stored quantity of "10" and an sQty of "3" store 7.
-        queryString = Val(queryQty) - Val(sQty)
+        newQty = Val(queryQty) - Val(sQty)
 
         sqlUpdateField.CommandText = "UPDATE Ubica SET Cantidad = @cantidad WHERE Ubicacion = @ubicacion"
-        sqlUpdateField.Parameters.Add(New SqlCeParameter("@cantidad", queryString))
+        sqlUpdateField.Parameters.Add(New SqlCeParameter("@cantidad", newQty))
         sqlUpdateField.Parameters.Add(New SqlCeParameter("@ubicacion", If(sUbica, String.Empty)))
 
         sqlUpdateField.ExecuteNonQuery()
